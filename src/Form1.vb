@@ -639,7 +639,7 @@ Public Class Form1
             Dim parts() As String = selectedUrl.Split("/"c)
             Dim ResultFile As String = Path.GetFileName(parts(parts.Length - 1))
             If String.IsNullOrEmpty(ResultFile) OrElse ResultFile = "." OrElse ResultFile = ".." OrElse _
-                Not String.Equals(Path.GetDirectoryName(Path.GetFullPath("C:\" & ResultFile)), "C:\", StringComparison.OrdinalIgnoreCase) Then
+                Not String.Equals(Path.GetFullPath("C:\" & ResultFile), Path.GetFullPath("C:\") & ResultFile, StringComparison.OrdinalIgnoreCase) Then
                 MsgBox("The selected file name is not valid.", MsgBoxStyle.Exclamation, "Error")
                 Exit Sub
             End If
