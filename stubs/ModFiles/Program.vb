@@ -3,6 +3,8 @@
 ' HTTP proxy (full URL in the request line) or plainly (path and Host header), with the bytes
 ' of the file under files/ that the URL's path names; a missing file is a 404.
 Public Module Program
+    Private ReadOnly root As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "files"))
+
     Public Sub Main(ByVal args() As String)
         Dim port As Integer = If(args.Length > 0, Integer.Parse(args(0)), 8080)
         Dim listener As New TcpListener(IPAddress.Loopback, port)
@@ -28,7 +30,6 @@ Public Module Program
                 Dim slash As Integer = target.IndexOf("/"c, 7)
                 target = If(slash < 0, "/", target.Substring(slash))
             End If
-            Dim root As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "files"))
             Dim name As String = Path.GetFullPath(Path.Combine(root, Uri.UnescapeDataString(target.TrimStart("/"c))))
             Dim body() As Byte
             Dim status As String

@@ -62,10 +62,7 @@ Public Class Form1Tests
     <Fact>
     Public Sub GetListFailsWhenTheHostCannotBeReached()
         Dim reached As IWebProxy = WebRequest.DefaultWebProxy
-        Dim closed As New Sockets.TcpListener(IPAddress.Loopback, 0)
-        closed.Start()
-        WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:" & CType(closed.LocalEndpoint, IPEndPoint).Port)
-        closed.Stop()
+        WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:" & ModFilesHost.FreePort())
         Try
             Assert.ThrowsAny(Of WebException)(Sub() Call New ServerClient().GetList(form.ListBox5, form.UpdatedApps, "apps.txt"))
         Finally

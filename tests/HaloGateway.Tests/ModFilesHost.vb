@@ -5,11 +5,16 @@
 Public Class ModFilesHost
     Public Shared ReadOnly Port As Integer = StartStandIn()
 
-    Private Shared Function StartStandIn() As Integer
+    ' A port on 127.0.0.1 that nothing listens on.
+    Public Shared Function FreePort() As Integer
         Dim probe As New Sockets.TcpListener(IPAddress.Loopback, 0)
         probe.Start()
-        Dim freePort As Integer = CType(probe.LocalEndpoint, IPEndPoint).Port
+        FreePort = CType(probe.LocalEndpoint, IPEndPoint).Port
         probe.Stop()
+    End Function
+
+    Private Shared Function StartStandIn() As Integer
+        Dim freePort As Integer = ModFilesHost.FreePort()
         Dim host As New Threading.Thread(Sub() ModFiles.Program.Main(New String() {freePort.ToString()}))
         host.IsBackground = True
         host.Start()
