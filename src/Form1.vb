@@ -4,6 +4,7 @@ Public Class Form1
     Inherits System.Windows.Forms.Form
     Public SelectedMod As String
     Public SelectedProgram As String
+    Private DownloadError As Exception
     Public UpdatedApps As New ListBox
     Private Sub ListBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox2.SelectedIndexChanged
         TextBox1.Text = ListBox2.SelectedItem
@@ -14,6 +15,7 @@ Public Class Form1
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        If ListBox2.SelectedIndex = -1 Then Exit Sub
         Progress.Show()
         Me.SelectedProgram = Me.TextBox1.Text
         ProgramDownloader.RunWorkerAsync()
@@ -22,6 +24,10 @@ Public Class Form1
         End While
 
         Progress.Close()
+        If Me.DownloadError IsNot Nothing Then
+            MsgBox("Could Not Download " & Me.SelectedProgram & ": " & Me.DownloadError.Message, MsgBoxStyle.Exclamation, "Error")
+            Exit Sub
+        End If
         MsgBox("Finished Downloading. File saved to C:\", MsgBoxStyle.Exclamation, "Done!")
     End Sub
 
@@ -56,7 +62,8 @@ Public Class Form1
     End Sub
 
     Private Sub ProgramDownloader_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles ProgramDownloader.DoWork
-
+        ' The tool that Button1_Click took from TextBox1; this thread reads no control
+        Dim TextBox1 = New With {.Text = Me.SelectedProgram}
         If TextBox1.Text = "ADI 2" Then
             My.Computer.Network.DownloadFile("http://www.modfiles.example/files/Downloads/ModdingDownloads/ModdingApps/ADI2.rar", "C:\ADI2.rar")
         End If
@@ -351,7 +358,7 @@ Public Class Form1
         End If
 
         If TextBox1.Text = "Reflector" Then
-            My.Computer.Network.DownloadFile("http://www.modfiles.example/files/Downloads/ModdingDownloads/ModdingApps/Reflector.rar", "C:\Reflector.rar")
+            My.Computer.Network.DownloadFile("http://www.modfiles.example/files/Downloads/ModdingDownloads/ModdingApps/Reflector.rar", "C:\Reflector.rar", "", "", False, 100000, True)
 
         End If
         If TextBox1.Text = "Yelo" Then
@@ -437,7 +444,7 @@ Public Class Form1
         If TextBox1.Text = "Yelo Config Editor" Then
             My.Computer.Network.DownloadFile("http://www.modfiles.example/files/Downloads/ModdingDownloads/ModdingApps/Yelo-Config-Editor.rar", "C:\Yelo Config Editor.rar")
         End If
-        If Me.TextBox1.Text = "Contrail Editor" Then
+        If TextBox1.Text = "Contrail Editor" Then
             My.Computer.Network.DownloadFile("http://www.modfiles.example/forum/download.php?id=168", "C:\Contrail Editor.rar")
         End If
         If TextBox1.Text = "Pheonic Plugin Reader" Then
@@ -449,10 +456,14 @@ Public Class Form1
 
 
 
+    Private Sub ProgramDownloader_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles ProgramDownloader.RunWorkerCompleted
+        Me.DownloadError = e.Error
+    End Sub
+
     Private Sub MapDownloader_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles MapDownloader.DoWork
         Try
-            If File.Exists("C:\" & Me.SelectedMod & ".rar") Then
-                File.Delete("C:\" & Me.SelectedMod & ".rar")
+            If File.Exists("C:\" & Me.SelectedMod.Replace(" ", "_") & ".rar") Then
+                File.Delete("C:\" & Me.SelectedMod.Replace(" ", "_") & ".rar")
             End If
         Catch
         End Try

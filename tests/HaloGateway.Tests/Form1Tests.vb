@@ -12,7 +12,7 @@ Public Class Form1Tests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         form.Dispose()
-        For Each saved As String In Directory.GetFiles(".", "C:\*")
+        For Each saved As String In Directory.GetFiles(".", "?:\*")
             File.Delete(saved)
         Next
     End Sub
@@ -48,6 +48,28 @@ Public Class Form1Tests
         form.ListBox2.SelectedItem = "Blu"
         Assert.Equal(New String() {"Done!"}, ModFilesHost.AnswerBoxes(Sub() form.Button1.PerformClick()))
         Assert.Equal(ModFilesHost.Bytes("files/Downloads/ModdingDownloads/ModdingApps/Blu.rar"), File.ReadAllBytes("C:\Blu.rar"))
+    End Sub
+
+    <Fact>
+    Public Sub DownloadKeepsTheToolChosenWhenItStarted()
+        form.ListBox2.SelectedItem = "Blu"
+        Dim reached As IWebProxy = WebRequest.DefaultWebProxy
+        WebRequest.DefaultWebProxy = New ProxyThatRuns With {.Action = Sub() form.Invoke(New MethodInvoker(Sub() form.ListBox2.SelectedItem = "Bloc Editor"))}
+        Try
+            Assert.Equal(New String() {"Done!"}, ModFilesHost.AnswerBoxes(Sub() form.Button1.PerformClick()))
+        Finally
+            WebRequest.DefaultWebProxy = reached
+        End Try
+        Assert.True(File.Exists("C:\Blu.rar"))
+        Assert.False(File.Exists("c:\Bloc Editor.rar"))
+    End Sub
+
+    <Fact>
+    Public Sub DownloadIgnoresNoChoiceAndTellsOfAFailure()
+        Assert.Empty(ModFilesHost.AnswerBoxes(Sub() form.Button1.PerformClick()))
+        form.ListBox2.SelectedItem = "Blu"
+        File.WriteAllText("C:\Blu.rar", "older")
+        Assert.Equal(New String() {"Error"}, ModFilesHost.AnswerBoxes(Sub() form.Button1.PerformClick()))
     End Sub
 
     <Fact>
@@ -102,4 +124,20 @@ Public Class Form1Tests
         Assert.Equal(New String() {"About"}, ModFilesHost.AnswerBoxes(Sub() form.AboutToolStripMenuItem.PerformClick()))
         Assert.Equal(2, ModFilesHost.AnswerBoxes(Sub() form.UpdatedAppsDontShowToolStripMenuItem.PerformClick()).Count)
     End Sub
+
+    ' Sends requests to the stand-in, and first runs an action on the thread that makes them.
+    Private Class ProxyThatRuns
+        Implements IWebProxy
+        Public Action As Action
+        Public Property Credentials As ICredentials Implements IWebProxy.Credentials
+
+        Public Function GetProxy(ByVal destination As Uri) As Uri Implements IWebProxy.GetProxy
+            Action()
+            Return New Uri("http://127.0.0.1:" & ModFilesHost.Port)
+        End Function
+
+        Public Function IsBypassed(ByVal host As Uri) As Boolean Implements IWebProxy.IsBypassed
+            Return False
+        End Function
+    End Class
 End Class
