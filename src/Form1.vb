@@ -1,7 +1,6 @@
 Imports System.IO
 
 Public Class Form1
-    Inherits System.Windows.Forms.Form
     Public SelectedMod As String
     Public SelectedProgram As String
     Private DownloadError As Exception
