@@ -39,7 +39,6 @@ Public Class Form1
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Progress.Show()
-        Me.SelectedMod = Me.SelectedMod
         Me.MapDownloader.RunWorkerAsync()
         While MapDownloader.IsBusy
             System.Windows.Forms.Application.DoEvents()
