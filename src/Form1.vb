@@ -644,8 +644,7 @@ Public Class Form1
         If ListBox5.SelectedIndex = -1 Then
             'Dont Do Anything
         Else
-            Dim selectedUrl As String = UpdatedApps.SelectedItem.ToString
-            Dim parts() As String = selectedUrl.Split("/"c)
+            Dim parts() As String = UpdatedApps.SelectedItem.ToString.Split("/"c)
             Dim ResultFile As String = Path.GetFileName(parts(parts.Length - 1))
             If String.IsNullOrEmpty(ResultFile) OrElse ResultFile = "." OrElse ResultFile = ".." OrElse _
                 Not String.Equals(Path.GetFullPath("C:\" & ResultFile), Path.GetFullPath("C:\") & ResultFile, StringComparison.OrdinalIgnoreCase) Then
